@@ -1,0 +1,3 @@
+Public Class FormMessageBox
+
+End Class
