@@ -104,12 +104,12 @@ Module Device
         Environment.Exit(0)
     End Sub
 
-    'Sends one line, ended by LF CR, so that a CR is left waiting after every reply
     Private Sub Send(ByVal text As String)
         Dim bytes() As Byte = Encoding.ASCII.GetBytes(text)
         write(master, bytes, bytes.Length)
     End Sub
 
+    'Sends one line, ended by LF CR, so that a CR is left waiting after every reply
     Private Sub Reply(ByVal text As String)
         Send(text + Chr(10).ToString + Chr(13).ToString)
     End Sub
