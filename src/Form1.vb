@@ -373,14 +373,14 @@ Partial Class Form1
                     ' Each register gets at most 11 attempts, with temp running 0 to 10. A bad XOR
                     ' or a timeout inside the Try only logs and tries again.
                     While (temp < 11)
-                        'Clear serial port
-                        SerialPort1.Write(Chr(13).ToString)
-                        read_value1 = SerialPort1.ReadLine
-                        'Request value
-                        SerialPort1.Write("R" + ((channel * 10) + register).ToString + Chr(13).ToString)
-                        read_value1 = ""
-
                         Try
+                            'Clear serial port
+                            SerialPort1.Write(Chr(13).ToString)
+                            read_value1 = SerialPort1.ReadLine
+                            'Request value
+                            SerialPort1.Write("R" + ((channel * 10) + register).ToString + Chr(13).ToString)
+                            read_value1 = ""
+
                             read_value1 = SerialPort1.ReadLine()
                             read_value2 = SerialPort1.ReadLine()
                             reg1 = Convert.ToInt32(read_value1)
@@ -443,13 +443,13 @@ Partial Class Form1
             SerialPort1.ReadTimeout = 250
             temp = 0
             While (temp < 11)
-                SerialPort1.Write(Chr(13).ToString)
-                read_value1 = SerialPort1.ReadLine
-                'Request value
-                SerialPort1.Write("R" + register.ToString + Chr(13).ToString)
-                read_value1 = ""
-
                 Try
+                    SerialPort1.Write(Chr(13).ToString)
+                    read_value1 = SerialPort1.ReadLine
+                    'Request value
+                    SerialPort1.Write("R" + register.ToString + Chr(13).ToString)
+                    read_value1 = ""
+
                     read_value1 = SerialPort1.ReadLine()
                     read_value2 = SerialPort1.ReadLine()
                     reg1 = Convert.ToInt32(read_value1)

@@ -115,6 +115,19 @@ Public Class Form1Tests
         Assert.Equal(90000, form.TrackBar1.Value)
         Assert.Equal(7000, Form1.GlobalVariables.RegisterValues(2, 6))
         Assert.Equal(1, Form1.GlobalVariables.UseSameChannel)
+        'A clearing CR that the device misses is sent again, for all registers and for register 40
+        form.TextBox1.Text = ""
+        device.StandardInput.WriteLine()
+        AssertDeviceSaid("Will miss the next CR")
+        form.Button2.PerformClick()
+        AssertDeviceSaid("CR: missed")
+        Assert.Contains("Register reads Success!", form.TextBox1.Text)
+        device.StandardInput.WriteLine()
+        AssertDeviceSaid("Will miss the next CR", 2)
+        Dim mode As Integer = 5
+        form.ReadSingleRegister(form, EventArgs.Empty, 40, mode)
+        AssertDeviceSaid("CR: missed", 2)
+        Assert.Equal(1, mode)
     End Sub
 
     <Fact>

@@ -2,7 +2,7 @@
 ' LormeTec can be run and tested on Linux under Mono where no device is attached. It is not
 ' part of the program; on Windows the program talks to the real device on its COM port.
 ' Usage: mono Device.exe [link path, default /dev/ttyS_COM1]. Ctrl+C, or closing its standard
-' input, ends it.
+' input, ends it. Each line on its standard input makes it miss its next CR, as a noisy line would.
 
 Module Device
     <DllImport("libc", SetLastError:=True)> Private Function posix_openpt(ByVal flags As Integer) As Integer
@@ -41,6 +41,8 @@ Module Device
     Dim registers(40) As Integer
     'Servo positions, "normal" unless held by H
     Dim positions() As String = {"normal", "normal", "normal"}
+    'CRs still to be missed, one for each line read on standard input
+    Dim missedCRs As Integer
 
     Sub Main(ByVal args() As String)
         Dim slave As Integer
@@ -82,7 +84,10 @@ Module Device
         'Ctrl+C in a terminal, or the end of its standard input, ends it
         AddHandler Console.CancelKeyPress, AddressOf Quit
         Dim watcher As New System.Threading.Thread(Sub()
-                                                       Console.In.ReadToEnd()
+                                                       Do While Console.In.ReadLine() IsNot Nothing
+                                                           missedCRs += 1
+                                                           Console.WriteLine("Will miss the next CR")
+                                                       Loop
                                                        Quit(Nothing, Nothing)
                                                    End Sub)
         watcher.IsBackground = True
@@ -146,8 +151,13 @@ Module Device
                     Reply("OK")
                     Console.WriteLine("G: all servos normal")
                 Case Chr(13)
-                    Reply("")
-                    Console.WriteLine("CR: sent an empty line")
+                    If missedCRs > 0 Then
+                        missedCRs -= 1
+                        Console.WriteLine("CR: missed, sent nothing")
+                    Else
+                        Reply("")
+                        Console.WriteLine("CR: sent an empty line")
+                    End If
                 Case "R"c
                     value = registers(address)
                     Reply(value.ToString)
