@@ -520,7 +520,13 @@ Partial Class Form1
                 If portNames.GetValue(i).ToString().Contains("COM") Then
                     SerialPort1.PortName = portNames.GetValue(i)
                     If (SerialPort1.IsOpen.Equals(False)) Then
-                        SerialPort1.Open()
+                        Try
+                            SerialPort1.Open()
+                        Catch
+                            ' A port that another program holds is passed over.
+                            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Cannot open port " + portNames.GetValue(i).ToString()
+                            Continue For
+                        End Try
                     End If
 
                     read_value = SerialPort1.ReadExisting()
@@ -581,7 +587,7 @@ Partial Class Form1
             If (GlobalVariables.FoundDevice.Equals(False)) Then
                 'Create a popup that says sorry - no device found
                 CustomMessageBox(sender, e, "Check connections and try scanning again.", "No Device found!")
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "No device found! Last port checked was " + portNames.GetValue(count - 1).ToString
+                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "No device found! Last port checked was " + If(count > 0, portNames.GetValue(count - 1).ToString, "none")
             End If
             ProgressBar1.Value = 0
         Catch

@@ -69,6 +69,7 @@ Public Class Form1Tests
         Forms.Form1 = Nothing
         'A new Form1 starts as the program does, with no device found
         Form1.GlobalVariables.FoundDevice = False
+        File.Delete("/dev/ttyS_COM0")
         If device IsNot Nothing AndAlso Not device.HasExited Then EndDevice()
     End Sub
 
@@ -93,7 +94,10 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ScanForDeviceFindsDeviceAndReadsIt()
+        'A port that cannot be opened, as one that another program holds, is passed over
+        File.WriteAllText("/dev/ttyS_COM0", "")
         Dim form As Form1 = ShowForm1()
+        Assert.Contains("Cannot open port /dev/ttyS_COM0", form.TextBox1.Text)
         Assert.False(form.Button2.Enabled)
         StartDevice()
         form.Button1.PerformClick()
