@@ -42,7 +42,7 @@ Partial Class Form1
         GlobalVariables.FoundDevice = False
         GlobalVariables.UseSameChannel = 1
 
-        Me.Text = (Me.Text + " v" + My.Application.Info.Version.Major.ToString + "." + My.Application.Info.Version.MajorRevision.ToString + "." + My.Application.Info.Version.Minor.ToString)
+        Me.Text = (Me.Text + " v" + My.Application.Info.Version.Major.ToString + "." + My.Application.Info.Version.Minor.ToString + "." + My.Application.Info.Version.Build.ToString)
 
     End Sub
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
@@ -333,7 +333,7 @@ Partial Class Form1
     'Servo Position Handlers
     Private Sub RadioButton7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton7.CheckedChanged
         Try
-            If GlobalVariables.FoundDevice.Equals(True) Then
+            If GlobalVariables.FoundDevice.Equals(True) And RadioButton7.Checked Then
                 SendCommand("G", -1, e)
             End If
         Catch
@@ -683,7 +683,7 @@ Partial Class Form1
     'Set Device Input Configuration
     Private Sub RadioButton4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         Try
-            If (GlobalVariables.FoundDevice.Equals(True)) Then
+            If (GlobalVariables.FoundDevice.Equals(True) And RadioButton4.Checked) Then
                 ' The H argument is Channel * 3 plus 1 for low end, 2 for high end or 3 for
                 ' neutral. Channel index 1 at high end sends H5.
                 SendCommand("H", ((GlobalVariables.Channel * 3) + 1), e)
@@ -696,7 +696,7 @@ Partial Class Form1
 
     Private Sub RadioButton5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton5.CheckedChanged
         Try
-            If (GlobalVariables.FoundDevice.Equals(True)) Then
+            If (GlobalVariables.FoundDevice.Equals(True) And RadioButton5.Checked) Then
                 SendCommand("H", ((GlobalVariables.Channel * 3) + 2), e)
             End If
         Catch
@@ -707,7 +707,7 @@ Partial Class Form1
 
     Private Sub RadioButton6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
         Try
-            If (GlobalVariables.FoundDevice.Equals(True)) Then
+            If (GlobalVariables.FoundDevice.Equals(True) And RadioButton6.Checked) Then
                 SendCommand("H", ((GlobalVariables.Channel * 3) + 3), e)
             End If
         Catch
@@ -719,7 +719,7 @@ Partial Class Form1
     Private Sub RadioButton10_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton10.CheckedChanged
         Try
             GlobalVariables.UseSameChannel = 1
-            If (GlobalVariables.FoundDevice.Equals(True)) Then
+            If (GlobalVariables.FoundDevice.Equals(True) And RadioButton10.Checked) Then
                 SendData("W", 40, GlobalVariables.UseSameChannel, e)
             End If
         Catch
@@ -731,7 +731,7 @@ Partial Class Form1
     Private Sub RadioButton11_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton11.CheckedChanged
         Try
             GlobalVariables.UseSameChannel = 0
-            If (GlobalVariables.FoundDevice.Equals(True)) Then
+            If (GlobalVariables.FoundDevice.Equals(True) And RadioButton11.Checked) Then
                 SendData("W", 40, GlobalVariables.UseSameChannel, e)
             End If
         Catch

@@ -197,7 +197,7 @@ Public Class Form1Tests
         form.RadioButton6.Checked = True
         AssertDeviceSaid("H9: servo 3 held at neutral")
         form.RadioButton7.Checked = True
-        AssertDeviceSaid("G: all servos normal", 2)
+        AssertDeviceSaid("G: all servos normal")
     End Sub
 
     <Fact>
