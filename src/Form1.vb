@@ -96,7 +96,7 @@ Partial Class Form1
             read_value = SerialPort1.ReadExisting()
             ' The frame is letter, register, CR, value, CR, e.g. "w12", CR, "150000", CR. The
             ' write counts as confirmed when the reply line contains the value's text.
-            SerialPort1.Write(command.ToString + register.ToString + Chr(13).ToString + data.ToString + Chr(13).ToString)
+            SerialPort1.Write(command.ToString + register.ToString + vbCr + data.ToString + vbCr)
 
             'Check the input back
             read_value = ""
@@ -107,15 +107,15 @@ Partial Class Form1
                 read_value = SerialPort1.ReadLine()
             Catch
                 Console.WriteLine(e)
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + e.ToString
+                TextBox1.Text = TextBox1.Text + vbCrLf + e.ToString
             End Try
 
             If (read_value.Contains(data.ToString)) Then
                 Console.WriteLine("Write Confirmed!")
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Write Confirmed!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Write Confirmed!"
             Else
                 Console.WriteLine("Write Failure! " + read_value.Length.ToString + " chars received")
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Write failure!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Write failure!"
             End If
 
             SerialPort1.ReadTimeout = 250
@@ -141,7 +141,7 @@ Partial Class Form1
             If register > -1 Then
                 ' With a register the frame is letter, number and carriage return, e.g. "H5" plus
                 ' CR. With -1 only the bare letter is sent, with no terminator.
-                SerialPort1.Write(command.ToString + register.ToString + Chr(13).ToString)
+                SerialPort1.Write(command.ToString + register.ToString + vbCr)
             Else
                 SerialPort1.Write(command.ToString)
             End If
@@ -153,14 +153,14 @@ Partial Class Form1
                 read_value = SerialPort1.ReadLine()
             Catch
                 Console.WriteLine(e)
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + e.ToString
+                TextBox1.Text = TextBox1.Text + vbCrLf + e.ToString
             End Try
 
             'Check return for OK
             If (read_value.Contains("OK")) Then
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Command Write Confirmed!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Command Write Confirmed!"
             Else
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Command Write failure!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Command Write failure!"
             End If
 
             SerialPort1.ReadTimeout = 250
@@ -375,10 +375,10 @@ Partial Class Form1
                     While (temp < 11)
                         Try
                             'Clear serial port
-                            SerialPort1.Write(Chr(13).ToString)
+                            SerialPort1.Write(vbCr)
                             read_value1 = SerialPort1.ReadLine
                             'Request value
-                            SerialPort1.Write("R" + ((channel * 10) + register).ToString + Chr(13).ToString)
+                            SerialPort1.Write("R" + ((channel * 10) + register).ToString + vbCr)
                             read_value1 = ""
 
                             read_value1 = SerialPort1.ReadLine()
@@ -394,16 +394,16 @@ Partial Class Form1
                                 GlobalVariables.RegisterValues(channel, (register - 1)) = reg1
                                 successes = successes + 1
                                 Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
-                                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Read Register " + ((channel * 10) + register).ToString + ": " + GlobalVariables.RegisterValues(channel, (register - 1)).ToString
+                                TextBox1.Text = TextBox1.Text + vbCrLf + "Read Register " + ((channel * 10) + register).ToString + ": " + GlobalVariables.RegisterValues(channel, (register - 1)).ToString
                                 Exit While
                             Else
-                                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "XOR failure!" + ((channel * 10) + register).ToString + ": " + reg1.ToString + ":" + reg2.ToString + ":" + (reg1 Xor reg2).ToString
+                                TextBox1.Text = TextBox1.Text + vbCrLf + "XOR failure!" + ((channel * 10) + register).ToString + ": " + reg1.ToString + ":" + reg2.ToString + ":" + (reg1 Xor reg2).ToString
                             End If
 
                         Catch
                             Console.WriteLine(e)
-                            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + e.ToString()
-                            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Failed to Read Register " + ((channel * 10) + register).ToString + ": " + GlobalVariables.RegisterValues(channel, (register - 1)).ToString
+                            TextBox1.Text = TextBox1.Text + vbCrLf + e.ToString()
+                            TextBox1.Text = TextBox1.Text + vbCrLf + "Failed to Read Register " + ((channel * 10) + register).ToString + ": " + GlobalVariables.RegisterValues(channel, (register - 1)).ToString
                         End Try
 
                         temp = temp + 1
@@ -416,9 +416,9 @@ Partial Class Form1
             ' 21 is 3 channels times 7 registers. If any register used up its 11 attempts, this
             ' reports failure, and that register's array entry keeps its previous value.
             If (successes.Equals(21)) Then
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Register reads Success!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Register reads Success!"
             Else
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Register reads failure!"
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Register reads failure!"
             End If
         End If
 
@@ -444,10 +444,10 @@ Partial Class Form1
             temp = 0
             While (temp < 11)
                 Try
-                    SerialPort1.Write(Chr(13).ToString)
+                    SerialPort1.Write(vbCr)
                     read_value1 = SerialPort1.ReadLine
                     'Request value
-                    SerialPort1.Write("R" + register.ToString + Chr(13).ToString)
+                    SerialPort1.Write("R" + register.ToString + vbCr)
                     read_value1 = ""
 
                     read_value1 = SerialPort1.ReadLine()
@@ -461,16 +461,16 @@ Partial Class Form1
                         ' storage is ByRef, so a caller passing GlobalVariables.UseSameChannel
                         ' gets it updated in place. After 11 failed attempts it is left unchanged.
                         storage = reg1
-                        TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Read Register " + register.ToString + ": " + reg1.ToString
+                        TextBox1.Text = TextBox1.Text + vbCrLf + "Read Register " + register.ToString + ": " + reg1.ToString
                         Exit While
                     Else
-                        TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "XOR failure!" + register.ToString + ": " + reg1.ToString
+                        TextBox1.Text = TextBox1.Text + vbCrLf + "XOR failure!" + register.ToString + ": " + reg1.ToString
                     End If
 
                 Catch
                     Console.WriteLine(e)
-                    TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + e.ToString()
-                    TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Failed to Read Register " + register.ToString
+                    TextBox1.Text = TextBox1.Text + vbCrLf + e.ToString()
+                    TextBox1.Text = TextBox1.Text + vbCrLf + "Failed to Read Register " + register.ToString
                 End Try
 
                 temp = temp + 1
@@ -504,11 +504,11 @@ Partial Class Form1
 
         Try
             'loop thru serial ports until a device is found
-            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Scanning COM ports for device..."
+            TextBox1.Text = TextBox1.Text + vbCrLf + "Scanning COM ports for device..."
             Label8.Text = "Scanning COM ports for device..."
             For i = 0 To (count - 1)
                 Label8.Text = "Trying port " + portNames.GetValue(i).ToString()
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Trying port " + portNames.GetValue(i).ToString()
+                TextBox1.Text = TextBox1.Text + vbCrLf + "Trying port " + portNames.GetValue(i).ToString()
                 Console.WriteLine(Label8.Text)
 
                 'Test a port
@@ -524,7 +524,7 @@ Partial Class Form1
                             SerialPort1.Open()
                         Catch
                             ' A port that another program holds is passed over.
-                            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Cannot open port " + portNames.GetValue(i).ToString()
+                            TextBox1.Text = TextBox1.Text + vbCrLf + "Cannot open port " + portNames.GetValue(i).ToString()
                             Continue For
                         End Try
                     End If
@@ -554,7 +554,7 @@ Partial Class Form1
                         If read_value.Contains("Version") Then
                             Console.WriteLine("Device detected.  " + j.ToString + " tries " + read_value)
                             'Update global variables
-                            TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "Device detected.  " + j.ToString + " tries " + read_value
+                            TextBox1.Text = TextBox1.Text + vbCrLf + "Device detected.  " + j.ToString + " tries " + read_value
                             GlobalVariables.CommPortID = SerialPort1.PortName
                             Label8.Text = "Device detected on " + GlobalVariables.CommPortID
                             GlobalVariables.FoundDevice = True
@@ -587,7 +587,7 @@ Partial Class Form1
             If (GlobalVariables.FoundDevice.Equals(False)) Then
                 'Create a popup that says sorry - no device found
                 CustomMessageBox(sender, e, "Check connections and try scanning again.", "No Device found!")
-                TextBox1.Text = TextBox1.Text + Chr(13).ToString + Chr(10).ToString + "No device found! Last port checked was " + If(count > 0, portNames.GetValue(count - 1).ToString, "none")
+                TextBox1.Text = TextBox1.Text + vbCrLf + "No device found! Last port checked was " + If(count > 0, portNames.GetValue(count - 1).ToString, "none")
             End If
             ProgressBar1.Value = 0
         Catch
