@@ -354,7 +354,7 @@ Partial Class Form1
         Dim channel, register As Integer
         Dim read_value1, read_value2 As String
         Dim xor_value As Integer
-        Dim temp As Integer
+        Dim attempts As Integer
         Dim reg1, reg2 As Integer
         Dim successes As Integer = 0
 
@@ -369,10 +369,10 @@ Partial Class Form1
 
             For channel = 0 To 2
                 For register = 1 To 7
-                    temp = 0
-                    ' Each register gets at most 11 attempts, with temp running 0 to 10. A bad XOR
+                    attempts = 0
+                    ' Each register gets at most 11 attempts, counted 0 to 10. A bad XOR
                     ' or a timeout inside the Try only logs and tries again.
-                    While (temp < 11)
+                    While (attempts < 11)
                         Try
                             'Clear serial port
                             SerialPort1.Write(vbCr)
@@ -406,7 +406,7 @@ Partial Class Form1
                             TextBox1.Text = TextBox1.Text + vbCrLf + "Failed to Read Register " + ((channel * 10) + register).ToString + ": " + GlobalVariables.RegisterValues(channel, (register - 1)).ToString
                         End Try
 
-                        temp = temp + 1
+                        attempts = attempts + 1
                     End While
                 Next
 
@@ -431,7 +431,7 @@ Partial Class Form1
         Dim channel As Integer
         Dim read_value1, read_value2 As String
         Dim xor_value As Integer
-        Dim temp As Integer
+        Dim attempts As Integer
         Dim reg1, reg2 As Integer
         Dim successes As Integer = 0
 
@@ -441,8 +441,8 @@ Partial Class Form1
             End If
 
             SerialPort1.ReadTimeout = 250
-            temp = 0
-            While (temp < 11)
+            attempts = 0
+            While (attempts < 11)
                 Try
                     SerialPort1.Write(vbCr)
                     read_value1 = SerialPort1.ReadLine
@@ -473,7 +473,7 @@ Partial Class Form1
                     TextBox1.Text = TextBox1.Text + vbCrLf + "Failed to Read Register " + register.ToString
                 End Try
 
-                temp = temp + 1
+                attempts = attempts + 1
             End While
 
             SerialPort1.Close()
