@@ -428,12 +428,10 @@ Partial Class Form1
     ''' limit as ReadRegisterValues.
     ''' </summary>
     Public Sub ReadSingleRegister(ByVal sender As Object, ByVal e As System.EventArgs, ByVal register As Integer, ByRef storage As Integer)
-        Dim channel As Integer
         Dim read_value1, read_value2 As String
         Dim xor_value As Integer
         Dim attempts As Integer
         Dim reg1, reg2 As Integer
-        Dim successes As Integer = 0
 
         If (GlobalVariables.FoundDevice.Equals(True)) Then
             If (SerialPort1.IsOpen.Equals(False)) Then
@@ -455,9 +453,7 @@ Partial Class Form1
                     reg1 = Convert.ToInt32(read_value1)
                     reg2 = Convert.ToInt32(read_value2)
                     xor_value = (reg1 Xor reg2)
-                    ' channel is never assigned here, so it stays 0 and the XOR must equal the
-                    ' register number itself, e.g. 40 for the input mode register.
-                    If (xor_value.Equals((channel * 10) + register)) Then
+                    If (xor_value.Equals(register)) Then
                         ' storage is ByRef, so a caller passing GlobalVariables.UseSameChannel
                         ' gets it updated in place. After 11 failed attempts it is left unchanged.
                         storage = reg1
