@@ -379,8 +379,6 @@ Partial Class Form1
                             read_value1 = SerialPort1.ReadLine
                             'Request value
                             SerialPort1.Write("R" + ((channel * 10) + register).ToString + vbCr)
-                            read_value1 = ""
-
                             read_value1 = SerialPort1.ReadLine()
                             read_value2 = SerialPort1.ReadLine()
                             reg1 = Convert.ToInt32(read_value1)
@@ -446,8 +444,6 @@ Partial Class Form1
                     read_value1 = SerialPort1.ReadLine
                     'Request value
                     SerialPort1.Write("R" + register.ToString + vbCr)
-                    read_value1 = ""
-
                     read_value1 = SerialPort1.ReadLine()
                     read_value2 = SerialPort1.ReadLine()
                     reg1 = Convert.ToInt32(read_value1)
